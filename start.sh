@@ -1,6 +1,14 @@
 #!/usr/bin/env bash
-# Builds the program and starts it under Mono.
+# Builds the program and its stand-ins, starts the web stand-in on 127.0.0.1:8089 and the program under
+# Mono with its proxy setting pointed there, and stops the stand-in when the program ends.
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build -nologo -v q -clp:NoSummary src/AliBayZon.vbproj
-mono src/bin/Debug/net48/AliBayZon.exe
+for project in src/AliBayZon.vbproj stubs/WebStandIn/WebStandIn.vbproj; do
+  dotnet build -nologo -v q -clp:NoSummary "$project" >/dev/null || dotnet build -nologo -v q "$project"
+done
+mkdir -p logs
+mono stubs/WebStandIn/bin/Debug/net48/WebStandIn.exe 8089 logs/contact-form.log >> logs/web-stand-in.log &
+server=$!
+trap 'kill $server 2>/dev/null' EXIT
+sleep 1
+http_proxy=http://127.0.0.1:8089 mono src/bin/Debug/net48/AliBayZon.exe

@@ -1,6 +1,9 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
+' The forms of all tests share one display and one drawing library: the tests run one at a time.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Answers the program's message boxes, as a user would press OK, and keeps their texts. Mono shows a
 ''' MsgBox as a form of its own, so a timer on the test's thread finds it while the box waits.

@@ -6,7 +6,7 @@ Public Class StartTests
     <Fact>
     Public Sub MainWindowOpensWithMarketplacesCheckedAndVersion()
         Using answers As New Dialogs()
-            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
+            StandIn.UseProxy(9)
             Dim form = AliBayZon.My.MyProject.Forms.frmMain
             form.Show()
             Assert.Equal("AliBayZon - Best Shopper Software", form.Text)
@@ -16,7 +16,7 @@ Public Class StartTests
             Next
             Assert.Equal("1.0.0.0", form.lblCurrentVersion.Text)
             Assert.True(Dialogs.Until(Function() Regex.IsMatch(form.lblTime.Text, "^\d\d:\d\d:\d\d$"), 5))
-            form.Hide()
+            form.Dispose()
         End Using
     End Sub
 End Class
