@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Builds the program and its stand-ins, starts the web stand-in on 127.0.0.1:8089 and the program under
-# Mono with its proxy setting pointed there, and stops the stand-in when the program ends.
+# Mono with its proxy setting pointed there and the browser stand-in stubs/xdg-open first on PATH, and
+# stops the web stand-in when the program ends.
 set -euo pipefail
 cd "$(dirname "$0")"
 for project in src/AliBayZon.vbproj stubs/WebStandIn/WebStandIn.vbproj; do
@@ -11,4 +12,5 @@ mono stubs/WebStandIn/bin/Debug/net48/WebStandIn.exe 8089 logs/contact-form.log 
 server=$!
 trap 'kill $server 2>/dev/null' EXIT
 sleep 1
-http_proxy=http://127.0.0.1:8089 mono src/bin/Debug/net48/AliBayZon.exe
+PATH="$PWD/stubs:$PATH" XDG_OPEN_LOG="$PWD/logs/browser.log" http_proxy=http://127.0.0.1:8089 \
+  mono src/bin/Debug/net48/AliBayZon.exe

@@ -10,12 +10,12 @@ Friend Class StandIn
 
     Friend ReadOnly FormLog As String = Path.GetTempFileName()
     Friend ReadOnly Port As Integer
-    Private ReadOnly Server As Process
+    Private ReadOnly Server As Diagnostics.Process
 
     Friend Sub New()
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebStandIn.exe") & """ 0 """ & FormLog & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True}
-        Server = Process.Start(start)
+        Server = Diagnostics.Process.Start(start)
         Port = Integer.Parse(Server.StandardOutput.ReadLine().Split(":"c).Last())
         UseProxy(Port)
     End Sub
