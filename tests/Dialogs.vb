@@ -34,7 +34,9 @@ Friend Class Dialogs
         Return condition()
     End Function
 
+    ''' <summary>Pumps once more, so that the windows of a form disposed before leave the display.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Watch.Dispose()
+        Application.DoEvents()
     End Sub
 End Class

@@ -10,6 +10,8 @@ Friend Class StandIn
 
     Friend ReadOnly FormLog As String = Path.GetTempFileName()
     Friend ReadOnly Port As Integer
+    ''' <summary>The request lines the stand-in has answered, as it prints them.</summary>
+    Friend ReadOnly Requests As New Concurrent.ConcurrentQueue(Of String)
     Private ReadOnly Server As Diagnostics.Process
 
     Friend Sub New()
@@ -17,6 +19,14 @@ Friend Class StandIn
             .UseShellExecute = False, .RedirectStandardOutput = True}
         Server = Diagnostics.Process.Start(start)
         Port = Integer.Parse(Server.StandardOutput.ReadLine().Split(":"c).Last())
+        Threading.Tasks.Task.Run(
+            Sub()
+                Dim line = Server.StandardOutput.ReadLine()
+                While line IsNot Nothing
+                    Requests.Enqueue(line)
+                    line = Server.StandardOutput.ReadLine()
+                End While
+            End Sub)
         UseProxy(Port)
     End Sub
 
