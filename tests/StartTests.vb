@@ -5,8 +5,7 @@ Imports Xunit
 Public Class StartTests
     <Fact>
     Public Sub MainWindowOpensWithMarketplacesCheckedAndVersion()
-        Using answers As New Dialogs()
-            StandIn.UseProxy(9)
+        Using server As New StandIn(), answers As New Dialogs()
             Dim form = AliBayZon.My.MyProject.Forms.frmMain
             form.Show()
             Assert.Equal("AliBayZon - Best Shopper Software", form.Text)
@@ -16,6 +15,7 @@ Public Class StartTests
             Next
             Assert.Equal("1.0.0.0", form.lblCurrentVersion.Text)
             Assert.True(Dialogs.Until(Function() Regex.IsMatch(form.lblTime.Text, "^\d\d:\d\d:\d\d$"), 5))
+            Assert.Empty(answers.Texts)
             form.Dispose()
         End Using
     End Sub

@@ -87,7 +87,7 @@ Namespace Mono.WebKit
 
         Private Function Answer(name As String, args As Object()) As Object
             Select Case name
-                Case "Load", "get_Initialized"
+                Case "Load"
                     Return True
                 Case "get_Navigation"
                     Return Navigation
@@ -159,7 +159,7 @@ Namespace Mono.WebKit
                     Return Tags.FirstOrDefault(Function(tag) tag.Attribute("id") = CStr(args(0)))?.Element
                 Case "get_Forms"
                     Dim forms = Tags.Where(Function(tag) tag.Name = "form").Select(Function(tag) tag.Element).ToList()
-                    Return Answering.Create(Function(member, memberArgs) If(member = "GetEnumerator", forms.GetEnumerator(), If(member = "get_Count", CObj(forms.Count), Nothing)))
+                    Return Answering.Create(Function(member, memberArgs) If(member = "GetEnumerator", forms.GetEnumerator(), Nothing))
                 Case "InvokeScript"
                     If CStr(args(0)).Contains("submit()") Then Submit(Tags.FirstOrDefault(Function(tag) tag.Name = "form"))
             End Select
@@ -183,7 +183,7 @@ Namespace Mono.WebKit
         End Sub
     End Class
 
-    ''' <summary>A tag of the page; its element answers SetAttribute, GetAttribute and Owner.</summary>
+    ''' <summary>A tag of the page; its element answers SetAttribute and Owner.</summary>
     Friend Class Tag
         Friend ReadOnly Name As String
         Friend ReadOnly Form As Tag
@@ -198,8 +198,6 @@ Namespace Mono.WebKit
                     Select Case member
                         Case "SetAttribute"
                             Attributes(CStr(args(0)).ToLowerInvariant()) = CStr(args(1))
-                        Case "GetAttribute"
-                            Return Attribute(CStr(args(0)))
                         Case "get_Owner"
                             Return page.Document
                     End Select
