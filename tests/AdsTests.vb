@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Xunit
 
 Public Class AdsTests
@@ -25,6 +26,21 @@ Public Class AdsTests
             form.Show()
             Assert.Equal({"Connection Failed!"}, answers.Texts)
             Assert.Equal({"None"}, form.lstAdsInSoftware.Items.Cast(Of String)())
+            form.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BrokenRecordRestartsFromTheFirstAd()
+        Using server As New StandIn(), answers As New Dialogs()
+            Dim form = AliBayZon.My.MyProject.Forms.frmMain
+            form.Show()
+            form.lstAdsInSoftware.Items.AddRange({"Broken title", "Broken text"})
+            Dim showNextAd = form.GetType().GetMethod("HatzegAds", BindingFlags.Instance Or BindingFlags.NonPublic)
+            For Each title In {"Summer Sale", "Free Shipping", "Summer Sale", "Free Shipping"}
+                showNextAd.Invoke(form, Nothing)
+                Assert.Equal(title, form.lblAdText1.Text)
+            Next
             form.Dispose()
         End Using
     End Sub
