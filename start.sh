@@ -6,7 +6,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 for project in src/AliBayZon.vbproj stubs/WebStandIn/WebStandIn.vbproj stubs/MonoWebKit/MonoWebKit.vbproj; do
-  dotnet build -nologo -v q -clp:NoSummary "$project" >/dev/null || dotnet build -nologo -v q "$project"
+  dotnet build -nologo -v q "$project"
 done
 cp stubs/MonoWebKit/bin/Debug/net48/mono-webkit.dll src/bin/Debug/net48/
 mkdir -p logs
