@@ -347,7 +347,7 @@ Public Class frmMain
             Using streamReader
                 ' Every line of the file becomes one list item, so the file must keep the
                 ' four-line record order HatzegAds expects.
-                While streamReader.Peek() >= 0
+                While Not streamReader.EndOfStream
                     Talkin = streamReader.ReadLine()
                     lstAdsInSoftware.Items.Add(Talkin)
                 End While
