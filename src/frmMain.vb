@@ -113,24 +113,24 @@ Public Class frmMain
         Peilut += "Search for: " & txtSearch.Text & vbNewLine
         Chipus = txtSearch.Text
         ' Both the eBay and AliExpress targets are embedded URL-encoded inside another URL. For
-        ' them a space becomes %2B, which decodes once to "+". For example, "red shoes" becomes
-        ' "red%2Bshoes". Only spaces are converted; other characters are passed as typed.
-        Chipus = Chipus.Replace(" ", "%2B")
+        ' them the term is URL-encoded twice: a space becomes %2B, which decodes once to "+". For
+        ' example, "red shoes" becomes "red%2Bshoes", and "&" becomes %2526.
         Chipus = Chipus.Trim
+        Chipus = WebUtility.UrlEncode(WebUtility.UrlEncode(Chipus))
 
         ChipusMinus = txtSearch.Text
         ' Used in the eBay customid, e.g. "red shoes" becomes "red-shoes".
-        ChipusMinus = ChipusMinus.Replace(" ", "-")
         ChipusMinus = ChipusMinus.Trim
+        ChipusMinus = WebUtility.UrlEncode(ChipusMinus.Replace(" ", "-"))
 
         ChipusAmazon = txtSearch.Text
-        ' The Amazon query is not nested, so a plain "+" stands for each space.
-        ChipusAmazon = ChipusAmazon.Replace(" ", "+")
+        ' The Amazon query is not nested, so it is encoded once and a plain "+" stands for each space.
         ChipusAmazon = ChipusAmazon.Trim
+        ChipusAmazon = WebUtility.UrlEncode(ChipusAmazon)
 
         ChipusWalMart = txtSearch.Text
-        ChipusWalMart = ChipusWalMart.Replace(" ", "%2520")
         ChipusWalMart = ChipusWalMart.Trim
+        ChipusWalMart = ChipusWalMart.Replace(" ", "%2520")
 
         ' Hidden and disabled while the browser windows are launched, so Enter or a click cannot
         ' start another round meanwhile.
