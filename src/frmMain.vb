@@ -138,30 +138,32 @@ Public Class frmMain
         txtSearch.Enabled = False
 
 
-        'Ebay
-        If chkEbay.CheckState = CheckState.Checked Then
-            ' Each checked marketplace opens its own browser window or tab. If none is checked,
-            ' nothing opens.
-            SapakSearch = "http://rover.ebay.com/rover/1/711-53200-19255-0/1?ff3=4&pub=EBAY_PUBLISHER_ID&toolid=10001&campid=EBAY_CAMPAIGN_ID&customid=softool-" & ChipusMinus & "&mpre=https%3A%2F%2Fwww.ebay.com%2Fsch%2Fi.html%3F_from%3DR40%26_trksid%3Dm570.l1313%26_nkw%3D" & Chipus & "%26_sacat%3D0"
-            NavigateWebURL(SapakSearch)
-        End If
+        Try
+            'Ebay
+            If chkEbay.CheckState = CheckState.Checked Then
+                ' Each checked marketplace opens its own browser window or tab. If none is checked,
+                ' nothing opens.
+                SapakSearch = "http://rover.ebay.com/rover/1/711-53200-19255-0/1?ff3=4&pub=EBAY_PUBLISHER_ID&toolid=10001&campid=EBAY_CAMPAIGN_ID&customid=softool-" & ChipusMinus & "&mpre=https%3A%2F%2Fwww.ebay.com%2Fsch%2Fi.html%3F_from%3DR40%26_trksid%3Dm570.l1313%26_nkw%3D" & Chipus & "%26_sacat%3D0"
+                NavigateWebURL(SapakSearch)
+            End If
 
-        'Amazon
-        If chkAmazon.CheckState = CheckState.Checked Then
-            SapakSearch = "https://www.amazon.com/s/ref=nb_sb_noss_1?url=search-alias%3Daps&field-keywords=" & ChipusAmazon & "&_encoding=UTF8&tag=AMAZON_ASSOCIATE_TAG&linkCode=ur2&linkId=AMAZON_LINK_ID&camp=1789&creative=9325"
-            NavigateWebURL(SapakSearch)
-        End If
+            'Amazon
+            If chkAmazon.CheckState = CheckState.Checked Then
+                SapakSearch = "https://www.amazon.com/s/ref=nb_sb_noss_1?url=search-alias%3Daps&field-keywords=" & ChipusAmazon & "&_encoding=UTF8&tag=AMAZON_ASSOCIATE_TAG&linkCode=ur2&linkId=AMAZON_LINK_ID&camp=1789&creative=9325"
+                NavigateWebURL(SapakSearch)
+            End If
 
-        'Aliexpress
-        If chkAliexpress.CheckState = CheckState.Checked Then
-            SapakSearch = "https://alitems.com/g/ALIEXPRESS_AFFILIATE_ID/?subid=softtool-aliexp&ulp=https%3A%2F%2Fwww.aliexpress.com%2Fwholesale%3FcatId%3D0%26initiative_id%3DSB_" & "20190127135903%26SearchText%3D" & Chipus
-            NavigateWebURL(SapakSearch)
-        End If
-
-        Me.Cursor = Cursors.Default
-        btnSearch.Visible = True
-        txtSearch.Enabled = True
-        txtSearch.Focus()
+            'Aliexpress
+            If chkAliexpress.CheckState = CheckState.Checked Then
+                SapakSearch = "https://alitems.com/g/ALIEXPRESS_AFFILIATE_ID/?subid=softtool-aliexp&ulp=https%3A%2F%2Fwww.aliexpress.com%2Fwholesale%3FcatId%3D0%26initiative_id%3DSB_" & "20190127135903%26SearchText%3D" & Chipus
+                NavigateWebURL(SapakSearch)
+            End If
+        Finally
+            Me.Cursor = Cursors.Default
+            btnSearch.Visible = True
+            txtSearch.Enabled = True
+            txtSearch.Focus()
+        End Try
     End Sub
 #End Region
 
