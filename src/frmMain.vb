@@ -227,7 +227,7 @@ Public Class frmMain
         End
     End Sub
 
-    Private Sub ShelachToSql()
+    Private Sub ShelachToContactForm()
         Me.Cursor = Cursors.WaitCursor
 
         ' The message carries the product version, the current culture name and the session log
@@ -321,12 +321,12 @@ Public Class frmMain
         wbrContact.Navigate("http://www.calranix.example/contact/?tid=alibayzon", False)
 
         ' Navigate returns before the page is loaded. Messages are pumped until loading completes
-        ' so that ShelachToSql can find the form fields.
+        ' so that ShelachToContactForm can find the form fields.
         Do While (wbrContact.ReadyState <> WebBrowserReadyState.Complete)
             Application.DoEvents()
         Loop
 
-        ShelachToSql()
+        ShelachToContactForm()
         wbrContact.Visible = False
     End Sub
 
