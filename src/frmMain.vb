@@ -292,9 +292,7 @@ Public Class frmMain
         lblAdText2.Text = ""
         lblAdText3.Text = ""
 
-        Dim Girsa As String
-        Girsa = Application.ProductVersion
-        lblCurrentVersion.Text = Girsa
+        lblCurrentVersion.Text = Application.ProductVersion
         Hatchala()
     End Sub
 
