@@ -20,7 +20,7 @@ Imports System.Drawing
 Imports System.Data.SqlClient
 
 Public Class frmMain
-#Region "********************* Dcralations ********************* "
+#Region "********************* Declarations ********************* "
     Dim Chipus, ChipusMinus, ChipusWalMart, ChipusAmazon As String
     Dim SapakSearch As String = ""
     Dim Mone As Integer
