@@ -333,8 +333,8 @@ Public Class frmMain
     ''' never zero even if the download fails, so Hatchala does not retry the load.
     ''' </summary>
     Private Sub LoadAdsInSoftware()
-        Dim Talkin As String = "None"
-        lstAdsInSoftware.Items.Add(Talkin)
+        Dim AdsLine As String = "None"
+        lstAdsInSoftware.Items.Add(AdsLine)
         Try
             Dim httpRequest As HttpWebRequest
             Dim httpResponse As HttpWebResponse
@@ -348,8 +348,8 @@ Public Class frmMain
                 ' Every line of the file becomes one list item, so the file must keep the
                 ' four-line record order HatzegAds expects.
                 While Not streamReader.EndOfStream
-                    Talkin = streamReader.ReadLine()
-                    lstAdsInSoftware.Items.Add(Talkin)
+                    AdsLine = streamReader.ReadLine()
+                    lstAdsInSoftware.Items.Add(AdsLine)
                 End While
             End Using
         Catch ex As Exception
